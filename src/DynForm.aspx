@@ -18,6 +18,7 @@
     
     </style>
     <link type="text/css" rel="stylesheet" href="css/StyleForms.css" />
+    <script type="text/javascript" src="js/DynForm.js"></script>
 </head>
 <body>
     <form id="checklistForm" runat="server" method="post">

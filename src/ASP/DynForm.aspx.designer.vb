@@ -20,7 +20,6 @@ Public Class dynform_aspx
     Public Sub New()
         Me.AppRelativeVirtualPath = "~/DynForm.aspx"
         If Not __initialized Then
-            __stringResource = Me.ReadStringResource()
             Dim dependencies(1) As String
             dependencies(0) = "~/DynForm.aspx"
             dependencies(1) = "~/DynForm.aspx.vb"
@@ -86,9 +85,9 @@ Public Class dynform_aspx
         parser.AddParsedSubObject(__BuildControl__control4())
         parser.AddParsedSubObject(__BuildControl__control5())
         parser.AddParsedSubObject(__BuildControl__control6())
-        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(0, 414, True))
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & Space(4) & "<!--[if lt IE 9]>" & vbCrLf & Space(4) & "<script type=""text/javascript"" src=""js/iepp.js""></script>" & vbCrLf & vbTab & "<![endif]-->" & vbCrLf & Space(4) & "<style type=""text/css"">" & vbCrLf & Space(4) & "A" & vbCrLf & Space(4) & "{" & vbCrLf & Space(8) & "text-decoration:none;" & vbCrLf & Space(4) & "}" & vbCrLf & Space(4) & vbCrLf & Space(4) & "</style>" & vbCrLf & Space(4)))
         parser.AddParsedSubObject(__BuildControl__control7())
-        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(414, 12321, True))
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & Space(4) & "<script type=""text/javascript"" src=""js/DynForm.js""></script>" & vbCrLf))
         Return head
     End Function
 
@@ -290,21 +289,21 @@ Public Class dynform_aspx
         CType(div, IAttributeAccessor).SetAttribute("class", "divList")
         CType(div, IAttributeAccessor).SetAttribute("style", "width:98%;overflow:auto;height:94%; top:10px;left:10px")
         Dim parser As IParserAccessor = div
-        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(12735, 4128, True))
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & Space(24) & "<table style=""background-color: #EFEFEF;width: 100%;"">" & vbCrLf & Space(28) & "<tr>" & vbCrLf & Space(32) & "<td align=""left"" valign=""top"" colspan=""2"" style=""width:130px;"">" & vbCrLf & Space(36) & "Question Details <span style=""color: red;"">*</span>" & vbCrLf & Space(32) & "</td>" & vbCrLf & Space(32) & "<td style=""width: 63%;"">" & vbCrLf & Space(36)))
         parser.AddParsedSubObject(__BuildControltxtItemDesc())
-        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(16863, 385, True))
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & Space(32) & "</td>" & vbCrLf & Space(32) & "<td align=""right"" valign=""top"" style=""width: 36%;"">" & vbCrLf & Space(36) & "<table style=""width: 100%;"">" & vbCrLf & Space(40) & "<tr>" & vbCrLf & Space(44) & "<td align=""left"" valign=""middle"" style=""width: 35%;"">" & vbCrLf & Space(48) & "<span>Order<span style=""color: red;"">*</span></span>&nbsp;&nbsp;" & vbCrLf & Space(44) & "</td>" & vbCrLf & Space(44) & "<td>" & vbCrLf & Space(48)))
         parser.AddParsedSubObject(__BuildControltxtOrder())
-        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(17248, 364, True))
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & Space(44) & "</td>" & vbCrLf & Space(40) & "</tr>" & vbCrLf & Space(40) & "<tr>" & vbCrLf & Space(44) & "<td align=""left"">" & vbCrLf & Space(48) & "Answer Type<span style=""color: red;"">*</span>&nbsp;&nbsp;" & vbCrLf & Space(44) & "</td>" & vbCrLf & Space(44) & "<td>" & vbCrLf & Space(48)))
         parser.AddParsedSubObject(__BuildControlddlControlType())
-        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(17612, 369, True))
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & Space(44) & "</td>" & vbCrLf & Space(40) & "</tr>" & vbCrLf & Space(36) & "</table>" & vbCrLf & Space(32) & "</td>" & vbCrLf & Space(28) & "</tr>" & vbCrLf & Space(28) & "<tr>" & vbCrLf & Space(32) & "<td valign=""top"" colspan=""2"">" & vbCrLf & Space(36) & "Custom Data" & vbCrLf & Space(32) & "</td>" & vbCrLf & Space(32) & "<td style=""width: 63%;"">" & vbCrLf & Space(36)))
         parser.AddParsedSubObject(__BuildControltxtCustomData())
-        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(17981, 428, True))
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & Space(32) & "</td>" & vbCrLf & Space(32) & "<td style=""width: 36%"">" & vbCrLf & Space(32) & "</td>" & vbCrLf & Space(28) & "</tr>" & vbCrLf & Space(28) & "<tr>" & vbCrLf & Space(32) & "<td valign=""top"" colspan=""2"">" & vbCrLf & Space(36) & "Multiple Choice Data:" & vbCrLf & Space(32) & "</td>" & vbCrLf & Space(32) & "<td style=""width: 63%;"">" & vbCrLf & Space(36)))
         parser.AddParsedSubObject(__BuildControltxtMultipleData())
-        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(18409, 388, True))
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & Space(32) & "</td>" & vbCrLf & Space(32) & "<td style=""width: 36%"">" & vbCrLf & Space(32) & "</td>" & vbCrLf & Space(28) & "</tr>" & vbCrLf & Space(28) & "<tr>" & vbCrLf & Space(32) & "<td valign=""top"" colspan=""2"">" & vbCrLf & Space(36) & "Other Required:" & Space(1)))
         parser.AddParsedSubObject(__BuildControlchkOtherReq())
         parser.AddParsedSubObject(New LiteralControl(" &nbsp;&nbsp;" & vbCrLf & Space(32)))
         parser.AddParsedSubObject(__BuildControltxtOtherCaption())
-        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(18797, 326, True))
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & Space(32) & "</td>" & vbCrLf & Space(32) & "<td style=""width: 63%;"">" & vbCrLf & Space(32) & "</td>" & vbCrLf & Space(32) & "<td align=""right"" style=""width: 36%;"">" & vbCrLf & Space(32) & "</td>" & vbCrLf & Space(28) & "</tr>" & vbCrLf & Space(28) & "<tr>" & vbCrLf & Space(32) & "<td colspan=""2"">" & vbCrLf & Space(36) & "Active" & Space(1)))
         parser.AddParsedSubObject(__BuildControlchkActive())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & Space(28) & "</td>" & vbCrLf & Space(24) & "</tr>" & vbCrLf & Space(24) & "<tr>" & vbCrLf & Space(28) & "<td colspan=""3"" align=""center"">" & vbCrLf & Space(32)))
         parser.AddParsedSubObject(__BuildControlbtnAddItem())
@@ -357,7 +356,7 @@ Public Class dynform_aspx
         CType(div, IAttributeAccessor).SetAttribute("class", "divList")
         CType(div, IAttributeAccessor).SetAttribute("style", "width:450px;top:10%;left:35%")
         Dim parser As IParserAccessor = div
-        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(19123, 529, True))
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & Space(24) & "<table style=""background-color: #EFEFEF;width: 100%;"">" & vbCrLf & Space(28) & "<tr>" & vbCrLf & Space(32) & "<td valign=""top"" colspan=""2"">" & vbCrLf & Space(36) & "Group Name <span style=""color: red;"">*</span>" & vbCrLf & Space(32) & "</td>" & vbCrLf & Space(32) & "<td>" & vbCrLf & Space(36)))
         parser.AddParsedSubObject(__BuildControltxtChklGroup())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & Space(28) & "</td>" & vbCrLf & Space(24) & "</tr>" & vbCrLf & Space(24) & "<tr>" & vbCrLf & Space(28) & "<td colspan=""3"" align=""center"">" & vbCrLf & Space(32)))
         parser.AddParsedSubObject(__BuildControlbtnGroupAdd())
@@ -441,9 +440,9 @@ Public Class dynform_aspx
         CType(div, IAttributeAccessor).SetAttribute("class", "divList")
         CType(div, IAttributeAccessor).SetAttribute("style", "width:450px;top:10%;left:35%")
         Dim parser As IParserAccessor = div
-        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(19652, 548, True))
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & Space(24) & "<table style=""background-color: #EFEFEF;width: 100%;"">" & vbCrLf & Space(28) & "<tr>" & vbCrLf & Space(32) & "<td valign=""top"" colspan=""2"">" & vbCrLf & Space(36) & "Form Name <span style=""color: red;"">*</span>" & vbCrLf & Space(32) & "</td>" & vbCrLf & Space(32) & "<td>" & vbCrLf & Space(36)))
         parser.AddParsedSubObject(__BuildControltxtFormName())
-        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(20200, 320, True))
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & Space(32) & "</td>" & vbCrLf & Space(28) & "</tr>" & Space(11) & vbCrLf & Space(28) & "<tr>" & vbCrLf & Space(32) & "<td style=""width:0.2%;""></td>" & vbCrLf & Space(32) & "<td style=""width:2%"">" & vbCrLf & Space(36)))
         parser.AddParsedSubObject(__BuildControlOptOP())
         parser.AddParsedSubObject(New LiteralControl("<label style=""padding: 2px;"" for=""OptOP"">OP</label></td>" & vbCrLf & Space(28) & "<td style=""width:2%"">"))
         parser.AddParsedSubObject(__BuildControlOptIP())
@@ -697,23 +696,23 @@ Public Class dynform_aspx
         CType(div, IAttributeAccessor).SetAttribute("class", "divReportForm")
         CType(div, IAttributeAccessor).SetAttribute("style", "width:100%;")
         Dim parser As IParserAccessor = div
-        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(20520, 272, True))
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & Space(20) & "<div style=""font-size:13px;text-align:center;padding-top:1%;font-weight:bold;"">" & vbCrLf & Space(32)))
         parser.AddParsedSubObject(__BuildControllblReportTitle())
-        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(20792, 796, True))
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & Space(36) & "</div>" & vbCrLf & Space(24) & "<div style=""border-bottom:solid 1px #eaeaea;background-color:#f5f5f5;padding: .5%;float: left;"">" & vbCrLf & Space(28) & "<div style=""text-align:right;float: left;"">" & vbCrLf & Space(32) & "Form List &nbsp;&nbsp;" & vbCrLf & Space(32)))
         parser.AddParsedSubObject(__BuildControlddlChklMaster())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & Space(60)))
         parser.AddParsedSubObject(__BuildControlbtnAddChecklist())
-        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(21588, 415, True))
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & Space(28) & "</div>" & vbCrLf & Space(28) & "<div style=""text-align:left;float: left; padding-left:.5%; padding-top:.5%;"">" & vbCrLf & Space(32) & "Select Page" & vbCrLf & Space(36) & "&nbsp; &nbsp;" & vbCrLf & Space(28) & "</div>" & vbCrLf & Space(28) & vbCrLf & Space(28) & "<div style=""text-align:left;float: left; padding-left:.5%;"">" & vbCrLf & Space(40)))
         parser.AddParsedSubObject(__BuildControlrdolPage())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & Space(56) & "</div>" & vbCrLf & Space(56) & "<div>" & vbCrLf & Space(60)))
         parser.AddParsedSubObject(__BuildControlimgbtnAddPage())
-        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(22003, 714, True))
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & Space(29) & "</div>" & vbCrLf & Space(24) & "</div>" & vbCrLf & Space(24) & "<div id=""divFormContent"" style=""position: relative; float:left; width: 100%;height: 100%;top: 10px;"">" & vbCrLf & Space(28)))
         parser.AddParsedSubObject(__BuildControlrepChecklist())
-        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(22717, 841, True))
+        parser.AddParsedSubObject(New LiteralControl(Space(3) & vbCrLf & Space(28) & "<div style=""text-align:center;padding:10px;top:25px;float:left;width:100%;"">" & vbCrLf & Space(40)))
         parser.AddParsedSubObject(__BuildControlbtnClose())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & Space(36)))
         parser.AddParsedSubObject(__BuildControlhdnParentGroup())
-        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(23558, 360, True))
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & Space(28) & "</div>" & vbCrLf & Space(24) & "</div>" & vbCrLf & Space(16)))
         Return div
     End Function
 
@@ -787,7 +786,6 @@ Public Class dynform_aspx
     <DebuggerNonUserCode()>
     Protected Overrides Sub FrameworkInitialize()
         MyBase.FrameworkInitialize()
-        Me.SetStringResourcePointer(__stringResource, 0)
         __BuildControlTree(Me)
         AddWrappedFileDependencies(__fileDependencies)
     End Sub
