@@ -8,8 +8,8 @@ Public Class DesignerPage
         Html = Client.GetStringAsync(Site.Url).Result
     End Sub
 
-    ' Presses a button, an image button or a postback link (its UniqueID), after setting the given
-    ' name / value pairs; a value of Nothing clears the field.
+    ' Presses a button, an image button or a postback control (its UniqueID; the repeater's Add Group
+    ' link by its ID), after setting the given name / value pairs; a value of Nothing clears the field.
     Public Function Press(control As String, ParamArray pairs() As String) As DesignerPage
         Dim form As New Dictionary(Of String, String)
         For Each input As Match In Regex.Matches(Html, "<input [^>]*>")
@@ -30,6 +30,8 @@ Public Class DesignerPage
             form(control & ".y") = "1"
         ElseIf Html.Contains("type=""submit"" name=""" & control & """") Then
             form(control) = "Save"
+        ElseIf control = "lnkBtnAddGroup" Then
+            form("__EVENTTARGET") = Regex.Match(Html, "repChecklist\$ctl\d+\$lnkBtnAddGroup").Value
         Else
             form("__EVENTTARGET") = control
         End If
@@ -56,7 +58,7 @@ Public Class DesignerPage
 
     ' Adds a top-level group to the chosen form and page.
     Public Function AddGroup(name As String) As DesignerPage
-        Return Press("repChecklist$ctl01$lnkBtnAddGroup").Press("btnGroupAdd", "txtChklGroup", name)
+        Return Press("lnkBtnAddGroup").Press("btnGroupAdd", "txtChklGroup", name)
     End Function
 
     Private Shared Function Attribute(tag As String, name As String) As String

@@ -10,6 +10,12 @@ Public Class Site
     Public Const Url As String = "http://127.0.0.1:8090/DynForm.aspx"
     Private ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "dynform-test-site")
 
+    Public ReadOnly Property DataFile As String
+        Get
+            Return Path.Combine(Folder, "App_Data", "DynForm.xml")
+        End Get
+    End Property
+
     Public Sub New()
         Run("rm -rf """ & Folder & """ && cp -r src """ & Folder & """ && rm -rf """ & Folder & "/App_Data""")
         Start()
