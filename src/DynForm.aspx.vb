@@ -115,6 +115,12 @@ Public Class CheckListForm
         Return Val(ddlChklMaster.SelectedValue)
     End Function
 
+    ' Refuses, with an alert, when no form is chosen.
+    Private Function FormChosen() As Boolean
+        If SelectedForm() = 0 Then Alert("Please select a form.")
+        Return SelectedForm() <> 0
+    End Function
+
     Private Function SelectedPage() As Integer
         Return Val(rdolPage.SelectedValue)
     End Function
@@ -236,10 +242,7 @@ Public Class CheckListForm
     End Sub
 
     Protected Sub imgbtnAddPage_Click(ByVal sender As Object, ByVal e As ImageClickEventArgs) Handles imgbtnAddPage.Click
-        If SelectedForm() = 0 Then
-            Alert("Please select a form.")
-            Return
-        End If
+        If Not FormChosen() Then Return
         Dim pages As DataTable = Store().Tables("Page")
         Dim pageNo As Integer = NextCode(pages, "PageNo", "FormCode = " & SelectedForm())
         pages.Rows.Add(SelectedForm(), pageNo)
@@ -262,10 +265,7 @@ Public Class CheckListForm
     End Sub
 
     Private Sub OpenGroup(groupCode As Integer, parentGroup As Integer, groupName As String)
-        If SelectedForm() = 0 Then
-            Alert("Please select a form.")
-            Return
-        End If
+        If Not FormChosen() Then Return
         ViewState("GroupCode") = groupCode
         hdnParentGroup.Value = parentGroup.ToString()
         txtChklGroup.Value = groupName
@@ -273,10 +273,7 @@ Public Class CheckListForm
     End Sub
 
     Protected Sub btnGroupAdd_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnGroupAdd.Click
-        If SelectedForm() = 0 Then
-            Alert("Please select a form.")
-            Return
-        End If
+        If Not FormChosen() Then Return
         If txtChklGroup.Value.Trim() = "" Then
             Alert("Please enter the group name.")
             Return

@@ -8,8 +8,8 @@ Public Class DesignerPage
         Html = Client.GetStringAsync(Site.Url).Result
     End Sub
 
-    ' Presses a button, an image button or a postback control (its UniqueID; the repeater's Add Group
-    ' link by its ID), after setting the given name / value pairs; a value of Nothing clears the field.
+    ' Presses a button, an image button or a postback control by its ID (the postback target that the
+    ' page renders for it), after setting the given name / value pairs; a value of Nothing clears the field.
     Public Function Press(control As String, ParamArray pairs() As String) As DesignerPage
         Dim form As New Dictionary(Of String, String)
         For Each input As Match In Regex.Matches(Html, "<input [^>]*>")
@@ -30,10 +30,9 @@ Public Class DesignerPage
             form(control & ".y") = "1"
         ElseIf Html.Contains("type=""submit"" name=""" & control & """") Then
             form(control) = "Save"
-        ElseIf control = "lnkBtnAddGroup" Then
-            form("__EVENTTARGET") = Regex.Match(Html, "repChecklist\$ctl\d+\$lnkBtnAddGroup").Value
         Else
-            form("__EVENTTARGET") = control
+            Dim target As Match = Regex.Match(Html, "__doPostBack\(\\?&#39;((?:\w+\$)*" & control & ")\\?&#39;")
+            form("__EVENTTARGET") = If(target.Success, target.Groups(1).Value, control)
         End If
         For i As Integer = 0 To pairs.Length - 1 Step 2
             form.Remove(pairs(i))
