@@ -13,7 +13,6 @@ Public Class dynform_aspx
     Inherits Global.CheckListForm
 
     Private Shared __initialized As Boolean
-    Private Shared __stringResource As Object
     Private Shared __fileDependencies As Object
 
     <DebuggerNonUserCode()>
@@ -299,11 +298,11 @@ Public Class dynform_aspx
         parser.AddParsedSubObject(__BuildControltxtCustomData())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & Space(32) & "</td>" & vbCrLf & Space(32) & "<td style=""width: 36%"">" & vbCrLf & Space(32) & "</td>" & vbCrLf & Space(28) & "</tr>" & vbCrLf & Space(28) & "<tr>" & vbCrLf & Space(32) & "<td valign=""top"" colspan=""2"">" & vbCrLf & Space(36) & "Multiple Choice Data:" & vbCrLf & Space(32) & "</td>" & vbCrLf & Space(32) & "<td style=""width: 63%;"">" & vbCrLf & Space(36)))
         parser.AddParsedSubObject(__BuildControltxtMultipleData())
-        parser.AddParsedSubObject(New LiteralControl(vbCrLf & Space(32) & "</td>" & vbCrLf & Space(32) & "<td style=""width: 36%"">" & vbCrLf & Space(32) & "</td>" & vbCrLf & Space(28) & "</tr>" & vbCrLf & Space(28) & "<tr>" & vbCrLf & Space(32) & "<td valign=""top"" colspan=""2"">" & vbCrLf & Space(36) & "Other Required:" & Space(1)))
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & Space(32) & "</td>" & vbCrLf & Space(32) & "<td style=""width: 36%"">" & vbCrLf & Space(32) & "</td>" & vbCrLf & Space(28) & "</tr>" & vbCrLf & Space(28) & "<tr>" & vbCrLf & Space(32) & "<td valign=""top"" colspan=""2"">" & vbCrLf & Space(36) & "Other Required: "))
         parser.AddParsedSubObject(__BuildControlchkOtherReq())
         parser.AddParsedSubObject(New LiteralControl(" &nbsp;&nbsp;" & vbCrLf & Space(32)))
         parser.AddParsedSubObject(__BuildControltxtOtherCaption())
-        parser.AddParsedSubObject(New LiteralControl(vbCrLf & Space(32) & "</td>" & vbCrLf & Space(32) & "<td style=""width: 63%;"">" & vbCrLf & Space(32) & "</td>" & vbCrLf & Space(32) & "<td align=""right"" style=""width: 36%;"">" & vbCrLf & Space(32) & "</td>" & vbCrLf & Space(28) & "</tr>" & vbCrLf & Space(28) & "<tr>" & vbCrLf & Space(32) & "<td colspan=""2"">" & vbCrLf & Space(36) & "Active" & Space(1)))
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & Space(32) & "</td>" & vbCrLf & Space(32) & "<td style=""width: 63%;"">" & vbCrLf & Space(32) & "</td>" & vbCrLf & Space(32) & "<td align=""right"" style=""width: 36%;"">" & vbCrLf & Space(32) & "</td>" & vbCrLf & Space(28) & "</tr>" & vbCrLf & Space(28) & "<tr>" & vbCrLf & Space(32) & "<td colspan=""2"">" & vbCrLf & Space(36) & "Active "))
         parser.AddParsedSubObject(__BuildControlchkActive())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & Space(28) & "</td>" & vbCrLf & Space(24) & "</tr>" & vbCrLf & Space(24) & "<tr>" & vbCrLf & Space(28) & "<td colspan=""3"" align=""center"">" & vbCrLf & Space(32)))
         parser.AddParsedSubObject(__BuildControlbtnAddItem())
@@ -622,17 +621,14 @@ Public Class dynform_aspx
     End Function
 
     Public Sub __DataBind__control19(ByVal sender As Object, ByVal e As EventArgs)
-        Dim Container As RepeaterItem
         Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-        Container = CType(target.BindingContainer, RepeaterItem)
         target.SetDataBoundString(0, Convert.ToString(Me.Eval("shtml"), CultureInfo.CurrentCulture))
     End Sub
 
     <DebuggerNonUserCode()>
     Private Sub __BuildControl__control18(ByVal __ctrl As Control)
-        Dim literal As DataBoundLiteralControl = __BuildControl__control19()
         Dim parser As IParserAccessor = __ctrl
-        parser.AddParsedSubObject(literal)
+        parser.AddParsedSubObject(__BuildControl__control19())
     End Sub
 
     <DebuggerNonUserCode()>
