@@ -1,4 +1,4 @@
-' Jobs 1-4 and 13: open the designer, add, choose and page forms, close.
+' Forms: open the designer, add, choose and page forms, close.
 <Collection("site")>
 Public Class FormTests
     Private ReadOnly Site As Site

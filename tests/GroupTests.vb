@@ -1,4 +1,4 @@
-' Jobs 5-8 and the groups of the preview (12): add, rename, sub group, delete.
+' Groups: add, rename, sub group, delete, and the groups of the preview.
 <Collection("site")>
 Public Class GroupTests
     Private ReadOnly Site As Site

@@ -1,4 +1,4 @@
-' Jobs 9-12: add, edit and delete questions, and their answers in the preview.
+' Questions: add, edit and delete questions, and their answers in the preview.
 <Collection("site")>
 Public Class QuestionTests
     ' A new form with one group, and the code of that group.
